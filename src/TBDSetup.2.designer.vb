@@ -1,0 +1,54 @@
+Partial Class TBDSetup
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents MakeChanges As System.Windows.Forms.Button
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents AboutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ConfigurationToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RescanConfigurationToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RunZephToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SetupTallaTecDroxToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
+    Friend WithEvents GamingKeyboard As System.Windows.Forms.GroupBox
+    Friend WithEvents NoGaming As RadioButton
+    Friend WithEvents G19 As RadioButton
+    Friend WithEvents G15 As RadioButton
+    Friend WithEvents GroupBox6 As GroupBox
+    Friend WithEvents GearSwitcher_Off As RadioButton
+    Friend WithEvents GearSwitcher_On As RadioButton
+    Friend WithEvents TabPage1 As TabPage
+    Friend WithEvents GroupBox4 As GroupBox
+    Friend WithEvents BuffText_Ignore As RadioButton
+    Friend WithEvents BuffText_SmallDrox As RadioButton
+    Friend WithEvents BuffText_StandardDrox As RadioButton
+    Friend WithEvents GroupBox3 As GroupBox
+    Friend WithEvents BuffIcon_Ignore As RadioButton
+    Friend WithEvents BuffIcon_SmallDrox As RadioButton
+    Friend WithEvents BuffIcon_StandardDrox As RadioButton
+    Friend WithEvents OtherOptions As TabPage
+    Friend WithEvents QuestTrackerChoice As GroupBox
+    Friend WithEvents QuestTracker_Ignore As RadioButton
+    Friend WithEvents QuestTracker_Default As RadioButton
+    Friend WithEvents QuestTracker_Small As RadioButton
+    Friend WithEvents BagsBank As GroupBox
+    Friend WithEvents Bank_Ignore As RadioButton
+    Friend WithEvents Bank_Small As RadioButton
+    Friend WithEvents Bank_Large As RadioButton
+    Friend WithEvents GroupBox2 As GroupBox
+    Friend WithEvents AbilitiesStyle_Ignore As RadioButton
+    Friend WithEvents AbilitiesStyle_Default As RadioButton
+    Friend WithEvents AbilitiesStyle_Core As RadioButton
+    Friend WithEvents AbilitiesStyle_Book As RadioButton
+    Friend WithEvents Book As GroupBox
+    Friend WithEvents QuestStyle_Ignore As RadioButton
+    Friend WithEvents QuestStyle_Default As RadioButton
+    Friend WithEvents QuestStyle_Core As RadioButton
+    Friend WithEvents QuestStyle_Book As RadioButton
+    Friend WithEvents TabPage2 As TabPage
+    Friend WithEvents GroupBox1 As GroupBox
+    Friend WithEvents Hotbar_Ignore As RadioButton
+    Friend WithEvents HotBar_Default As RadioButton
+    Friend WithEvents HotBar_40 As RadioButton
+    Friend WithEvents HotBar_28 As RadioButton
+End Class

@@ -1,0 +1,174 @@
+Partial Public Class TBDSetup
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Shows the chosen window type in an OK/Cancel notice, for example "G15 has been selected to
+    ''' be not controled by IxvoVex."
+    ''' </summary>
+    Private Sub NoChangeWarning(ByVal WindowType)
+        Dim nwtext As String = ""
+        Dim msg As String
+        nwtext = WindowType & " has been selected to be not controled by IxvoVex."
+        msg = MsgBox(nwtext, MsgBoxStyle.OkCancel, "Ignored Warning")
+    End Sub
+
+
+    Private Sub SetupTallaTecTellaviaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SetupTallaTecTellaviaToolStripMenuItem.Click
+        Dim userchoice As String
+
+        Dim G15Preset As Boolean = False
+        Dim G19Preset As Boolean = False
+        Dim N52Preset As Boolean = False
+
+        Dim TBDLoader1 As Boolean = False
+        Dim TBDLoader2 As Boolean = False
+        Dim TBDLoader3 As Boolean = False
+        Dim TBDLoader4 As Boolean = False
+        Dim TBDLoader5 As Boolean = False
+        Dim TBDLoader6 As Boolean = False
+
+        Dim Overwrite As Boolean = False
+
+        ' Exits before anything is checked or copied unless the user confirms.
+        userchoice = MsgBox("Going to setup files to the right folders.  You will still have to edit your Vangaurd.ini file according to the instrucitons.  This will copy layouts, and user.ini files to the appropriate folders.  Continue?", MsgBoxStyle.YesNo, "Setup Confirmation")
+
+        If userchoice = vbNo Then
+            Exit Sub
+        End If
+
+        ' Yes sets Overwrite and No leaves it False. Cancel exits with nothing copied.
+        userchoice = MsgBox("This setup routine will copy any files from the install that are missing, do you wish to be prompted to overwrite existing files for upgrade purposes? (Yes will prompt for existing files, No will only replace missing files, Cancel will cancel this process.", MsgBoxStyle.YesNoCancel)
+
+        If userchoice = vbCancel Then
+            Exit Sub
+        End If
+
+        If userchoice = vbYes Then
+            Overwrite = True
+        End If
+
+        ' Existence is read once for all nine targets before any copy starts. Each copy writes
+        ' only its own file, so the snapshot stays accurate.
+        G15Preset = FileIO.FileSystem.FileExists(TallaTecParentPath + "bin\UserTallatecG15.ini")
+        G19Preset = FileIO.FileSystem.FileExists(TallaTecParentPath + "bin\UserTallatecG19.ini")
+        N52Preset = FileIO.FileSystem.FileExists(TallaTecParentPath + "bin\UserTallatecN52.ini")
+        TBDLoader1 = FileIO.FileSystem.FileExists(TallaTecParentPath + "bin\UILoader1")
+        TBDLoader2 = FileIO.FileSystem.FileExists(TallaTecParentPath + "bin\UILoader2")
+        TBDLoader3 = FileIO.FileSystem.FileExists(TallaTecParentPath + "bin\UILoader3")
+        TBDLoader4 = FileIO.FileSystem.FileExists(TallaTecParentPath + "bin\UILoader4")
+        TBDLoader5 = FileIO.FileSystem.FileExists(TallaTecParentPath + "bin\UILoader5")
+        TBDLoader6 = FileIO.FileSystem.FileExists(TallaTecParentPath + "bin\UILoader6")
+
+        ' When Overwrite is True, every file is copied over without a per-file prompt. The prompt
+        ' appears only when Overwrite is False and the target already exists.
+        If G15Preset = False Or Overwrite = True Then
+            ' CopyFile throws if the source under User is missing. Nothing here catches it, so
+            ' every later file is skipped.
+            My.Computer.FileSystem.CopyFile(TallaTecPath + "User\UserTallatecG15.ini", TallaTecParentPath + "bin\UserTallatecG15.ini", True)
+        Else
+            userchoice = MsgBox("The UserTallaTecG15.ini file exists, do you wish to overwrite?", MsgBoxStyle.YesNo)
+            If userchoice = vbYes Then
+                My.Computer.FileSystem.CopyFile(TallaTecPath + "User\UserTallatecG15.ini", TallaTecParentPath + "bin\UserTallatecG15.ini", True)
+            End If
+        End If
+
+        If G19Preset = False Or Overwrite = True Then
+            My.Computer.FileSystem.CopyFile(TallaTecPath + "User\UserTallatecG19.ini", TallaTecParentPath + "bin\UserTallatecG19.ini", True)
+        Else
+            userchoice = MsgBox("The UserTallaTecG19.ini file exists, do you wish to overwrite?", MsgBoxStyle.YesNo)
+            If userchoice = vbYes Then
+                My.Computer.FileSystem.CopyFile(TallaTecPath + "User\UserTallatecG19.ini", TallaTecParentPath + "bin\UserTallatecG19.ini", True)
+            End If
+        End If
+
+        If N52Preset = False Or Overwrite = True Then
+            My.Computer.FileSystem.CopyFile(TallaTecPath + "User\UserTallatecN52.ini", TallaTecParentPath + "bin\UserTallatecN52.ini", True)
+        Else
+            userchoice = MsgBox("The UserTallaTecN52.ini file exists, do you wish to overwrite?", MsgBoxStyle.YesNo)
+            If userchoice = vbYes Then
+                My.Computer.FileSystem.CopyFile(TallaTecPath + "User\UserTallatecN52.ini", TallaTecParentPath + "bin\UserTallatecN52.ini", True)
+            End If
+        End If
+
+        ' The six loader presets follow the same rule as the ini presets, with names that differ
+        ' only by number.
+        If TBDLoader1 = False Or Overwrite = True Then
+            My.Computer.FileSystem.CopyFile(TallaTecPath + "User\UILoader1", TallaTecParentPath + "bin\UILoader1", True)
+        Else
+            userchoice = MsgBox("The UI Load Preset #1 file exists, do you wish to overwrite?", MsgBoxStyle.YesNo)
+            If userchoice = vbYes Then
+                My.Computer.FileSystem.CopyFile(TallaTecPath + "User\UILoader1", TallaTecParentPath + "bin\UILoader1", True)
+            End If
+        End If
+
+        If TBDLoader2 = False Or Overwrite = True Then
+            My.Computer.FileSystem.CopyFile(TallaTecPath + "User\UILoader2", TallaTecParentPath + "bin\UILoader2", True)
+        Else
+            userchoice = MsgBox("The UI Load Preset #2 file exists, do you wish to overwrite?", MsgBoxStyle.YesNo)
+            If userchoice = vbYes Then
+                My.Computer.FileSystem.CopyFile(TallaTecPath + "User\UILoader2", TallaTecParentPath + "bin\UILoader2", True)
+            End If
+        End If
+
+        If TBDLoader3 = False Or Overwrite = True Then
+            My.Computer.FileSystem.CopyFile(TallaTecPath + "User\UILoader3", TallaTecParentPath + "bin\UILoader3", True)
+        Else
+            userchoice = MsgBox("The UI Load Preset #3 file exists, do you wish to overwrite?", MsgBoxStyle.YesNo)
+            If userchoice = vbYes Then
+                My.Computer.FileSystem.CopyFile(TallaTecPath + "User\UILoader3", TallaTecParentPath + "bin\UILoader3", True)
+            End If
+        End If
+
+        If TBDLoader4 = False Or Overwrite = True Then
+            My.Computer.FileSystem.CopyFile(TallaTecPath + "User\UILoader4", TallaTecParentPath + "bin\UILoader4", True)
+        Else
+            userchoice = MsgBox("The UI Load Preset #4 file exists, do you wish to overwrite?", MsgBoxStyle.YesNo)
+            If userchoice = vbYes Then
+                My.Computer.FileSystem.CopyFile(TallaTecPath + "User\UILoader4", TallaTecParentPath + "bin\UILoader4", True)
+            End If
+        End If
+
+        If TBDLoader5 = False Or Overwrite = True Then
+            My.Computer.FileSystem.CopyFile(TallaTecPath + "User\UILoader5", TallaTecParentPath + "bin\UILoader5", True)
+        Else
+            userchoice = MsgBox("The UI Load Preset #5 file exists, do you wish to overwrite?", MsgBoxStyle.YesNo)
+            If userchoice = vbYes Then
+                My.Computer.FileSystem.CopyFile(TallaTecPath + "User\UILoader5", TallaTecParentPath + "bin\UILoader5", True)
+            End If
+        End If
+
+        If TBDLoader6 = False Or Overwrite = True Then
+            My.Computer.FileSystem.CopyFile(TallaTecPath + "User\UILoader6", TallaTecParentPath + "bin\UILoader6", True)
+        Else
+            userchoice = MsgBox("The UI Load Preset #6 file exists, do you wish to overwrite?", MsgBoxStyle.YesNo)
+            If userchoice = vbYes Then
+                My.Computer.FileSystem.CopyFile(TallaTecPath + "User\UILoader6", TallaTecParentPath + "bin\UILoader6", True)
+            End If
+        End If
+
+        userchoice = MsgBox("All files have been put in the right folders.  Be sure to read instructions if you want to use either the G15, G19, or the N52 User files.", MsgBoxStyle.OkCancel)
+
+
+    End Sub
+
+    Private Sub FindTallaTecPath()
+        'This will find the path where this directory is located.
+
+        Dim wholefilename As String
+        Dim filename As String
+        Dim parenticnlocation As Integer
+
+        ' TallaTecPath is the folder of the running assembly.
+        wholefilename = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetName.CodeBase)
+        TallaTecPath = wholefilename
+        ' InStr is 1-based and returns 0 when the marker is absent.
+        parenticnlocation = InStr(1, wholefilename, "\VGUIAssets\Shells", CompareMethod.Text)
+        ' Mid keeps everything up to and including the marker's leading backslash. For
+        ' "C:\Game\VGUIAssets\Shells\X" the position is 8, which gives "C:\Game\". The trailing
+        ' backslash lets callers append "bin\..." directly. With no match the length is 0, the
+        ' parent path is empty, and the bin targets become relative paths.
+        filename = Mid(wholefilename, 1, parenticnlocation)
+        TallaTecParentPath = filename
+    End Sub
+
+End Class

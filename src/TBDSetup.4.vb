@@ -20,6 +20,7 @@ Partial Public Class TBDSetup
 
         If Problem = True Then
             HoustonThereIsAProblem()
+            Exit Sub
         End If
 
         Dim CopyIndex As String

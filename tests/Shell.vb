@@ -3,7 +3,8 @@ Imports System.IO
 ''' <summary>
 ''' A fresh copy of stubs/TellaviaUI made the current folder, where TBDSetup is started as the
 ''' program starts it, and a timer that answers the modal MsgBox dialogs: it records each title and
-''' gives the next queued answer, or OK once the queue is empty.
+''' gives the next queued answer, or OK once the queue is empty. An exception that an event handler
+''' throws fails the test when the shell is disposed.
 ''' </summary>
 Friend Class Shell
     Implements IDisposable
@@ -14,6 +15,7 @@ Friend Class Shell
     Private ReadOnly Forms As New List(Of TBDSetup)
     Private WithEvents Ticker As New Timer
     Private Answered As Form
+    Private Thrown As Exception
 
     Public Sub New()
         Dim stub As String
@@ -23,6 +25,7 @@ Friend Class Shell
         Environment.CurrentDirectory = Folder
         Ticker.Interval = 50
         Ticker.Start()
+        AddHandler Application.ThreadException, AddressOf Handler_Threw
     End Sub
 
     Public Sub Answer(ByVal ParamArray replies() As DialogResult)
@@ -61,12 +64,22 @@ Friend Class Shell
         Next
     End Sub
 
+    Private Sub Handler_Threw(ByVal sender As System.Object, ByVal e As System.Threading.ThreadExceptionEventArgs)
+        If Thrown Is Nothing Then
+            Thrown = e.Exception
+        End If
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         Ticker.Stop()
+        RemoveHandler Application.ThreadException, AddressOf Handler_Threw
         For Each form In Forms
             form.Dispose()
         Next
         Environment.CurrentDirectory = Path.GetTempPath()
         Directory.Delete(Folder, True)
+        If Thrown IsNot Nothing Then
+            Throw New Exception("An event handler threw", Thrown)
+        End If
     End Sub
 End Class

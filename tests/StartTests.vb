@@ -15,4 +15,16 @@ Public Class StartTests
             Assert.Contains("Configuration Written", shell.Titles)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub StartWithoutIndexShowsTheErrorAndClosesWritingNothing()
+        Using shell As New Shell
+            IO.File.Delete("index.xml")
+            Dim form = shell.Start()
+            Assert.Equal({"Error"}, shell.Titles)
+            Assert.False(IO.File.Exists("Backup_index.xml"))
+            Assert.False(IO.File.Exists("TallaTec_Config.cfg"))
+            Assert.True(form.IsDisposed)
+        End Using
+    End Sub
 End Class

@@ -540,12 +540,12 @@ Partial Public Class TBDSetup
             End If
             If BuffBar <> "Ignore" Then
                 If BuffBar = "TallaTec" Then
-                    IndexFile = Replace(IndexFile, "<!--Window filename=""Tellavia_BufferHotbar_16.xml""/-->", "<Window filename=""Tellavia_BufferHotBar_16.xml""/>")
-                    IndexFile = Replace(IndexFile, "<Window filename=""Tellavia_BufferHotbar.xml""/>", "<!--Window filename=""Tellavia_BufferHotBar.xml""/-->")
+                    IndexFile = Replace(IndexFile, "<!--Window filename=""Tellavia_BufferHotbar_16.xml""/-->", "<Window filename=""Tellavia_BufferHotbar_16.xml""/>")
+                    IndexFile = Replace(IndexFile, "<Window filename=""Tellavia_BufferHotbar.xml""/>", "<!--Window filename=""Tellavia_BufferHotbar.xml""/-->")
                 End If
                 If BuffBar = "Normal" Then
-                    IndexFile = Replace(IndexFile, "<!--Window filename=""Tellavia_BufferHotbar.xml""/-->", "<Window filename=""Tellavia_BufferHotBar.xml""/>")
-                    IndexFile = Replace(IndexFile, "<Window filename=""Tellavia_BufferHotbar_16.xml""/>", "<!--Window filename=""Tellavia_BufferHotBar_16.xml""/-->")
+                    IndexFile = Replace(IndexFile, "<!--Window filename=""Tellavia_BufferHotbar.xml""/-->", "<Window filename=""Tellavia_BufferHotbar.xml""/>")
+                    IndexFile = Replace(IndexFile, "<Window filename=""Tellavia_BufferHotbar_16.xml""/>", "<!--Window filename=""Tellavia_BufferHotbar_16.xml""/-->")
                 End If
             End If
             ' GearSwitch has no "Ignore" check. Only "On" and "Off" act, and any other value

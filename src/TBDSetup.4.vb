@@ -538,10 +538,10 @@ Partial Public Class TBDSetup
             NoGaming.Checked = True
         End If
 
-        If (InStr(IndexFile, "<Window filename=""Tellavia_BufferBar_16.xml""/>", CompareMethod.Text) <> 0) Then
+        If (InStr(IndexFile, "<Window filename=""Tellavia_BufferHotbar_16.xml""/>", CompareMethod.Text) <> 0) Then
             BuffBar = "TallaTec"
             BuffBar_TallaTec.Checked = True
-        ElseIf (InStr(IndexFile, "<Window filename=""Tellavia_BuffBar.xml""/-->", CompareMethod.Text) <> 0) Then
+        ElseIf (InStr(IndexFile, "<Window filename=""Tellavia_BufferHotbar.xml""/>", CompareMethod.Text) <> 0) Then
             BuffBar = "Normal"
             BuffBar_Normal.Checked = True
         Else

@@ -49,6 +49,16 @@ Friend Class Shell
         File.WriteAllText(Path.Combine(Folder, name), text)
     End Sub
 
+    ''' <summary>The index entry of a window as MakeChanges_Click writes it live.</summary>
+    Public Shared Function Live(ByVal window As String) As String
+        Return "<Window filename=""" & window & """/>"
+    End Function
+
+    ''' <summary>The same entry commented out.</summary>
+    Public Shared Function Off(ByVal window As String) As String
+        Return "<!--Window filename=""" & window & """/-->"
+    End Function
+
     Private Sub Ticker_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Ticker.Tick
         For Each open As Form In Application.OpenForms
             If open.Modal AndAlso open IsNot Answered Then

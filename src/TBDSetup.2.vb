@@ -78,19 +78,19 @@ Partial Public Class TBDSetup
         QuestTracker = "Default"
     End Sub
 
-    Private Sub RadioButton5_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BuffIcon_StandardTellavia.CheckedChanged
+    Private Sub RadioButton5_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BuffIcon_StandardTellavia.CheckedChanged, BuffIcon_StandardDrox.CheckedChanged
         IconBuffs = "Standard"
     End Sub
 
-    Private Sub RadioButton6_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BuffIcon_SmallTellavia.CheckedChanged
+    Private Sub RadioButton6_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BuffIcon_SmallTellavia.CheckedChanged, BuffIcon_SmallDrox.CheckedChanged
         IconBuffs = "Small"
     End Sub
 
-    Private Sub RadioButton7_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BuffText_StandardTellavia.CheckedChanged
+    Private Sub RadioButton7_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BuffText_StandardTellavia.CheckedChanged, BuffText_StandardDrox.CheckedChanged
         TextBuffs = "Standard"
     End Sub
 
-    Private Sub RadioButton8_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BuffText_SmallTellavia.CheckedChanged
+    Private Sub RadioButton8_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BuffText_SmallTellavia.CheckedChanged, BuffText_SmallDrox.CheckedChanged
         TextBuffs = "Small"
     End Sub
 

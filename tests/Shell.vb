@@ -1,5 +1,3 @@
-Imports System.IO
-
 ''' <summary>
 ''' A fresh copy of stubs/TellaviaUI made the current folder, where TBDSetup is started as the
 ''' program starts it, and a timer that answers the modal MsgBox dialogs: it records each title and
@@ -48,16 +46,6 @@ Friend Class Shell
     Public Sub Write(ByVal name As String, ByVal text As String)
         File.WriteAllText(Path.Combine(Folder, name), text)
     End Sub
-
-    ''' <summary>The index entry of a window as MakeChanges_Click writes it live.</summary>
-    Public Shared Function Live(ByVal window As String) As String
-        Return "<Window filename=""" & window & """/>"
-    End Function
-
-    ''' <summary>The same entry commented out.</summary>
-    Public Shared Function Off(ByVal window As String) As String
-        Return "<!--Window filename=""" & window & """/-->"
-    End Function
 
     Private Sub Ticker_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Ticker.Tick
         For Each open As Form In Application.OpenForms

@@ -26,10 +26,8 @@ Friend Class Shell
         AddHandler Application.ThreadException, AddressOf Handler_Threw
     End Sub
 
-    Public Sub Answer(ByVal ParamArray replies() As DialogResult)
-        For Each reply In replies
-            Answers.Enqueue(reply)
-        Next
+    Public Sub Answer(ByVal reply As DialogResult)
+        Answers.Enqueue(reply)
     End Sub
 
     Public Function Start() As TBDSetup

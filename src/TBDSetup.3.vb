@@ -57,7 +57,9 @@ Partial Public Class TBDSetup
                     ' CoreFlashCraft.xml is live only under MaddyCore. The MaddyCraft and Default
                     ' branches both comment it out.
                     IndexFile = Replace(IndexFile, "<!--Window filename=""CoreFlashCraft.xml""/-->", "<Window filename=""CoreFlashCraft.xml""/>")
-
+                    IndexFile = Replace(IndexFile, "<!-- CraftingType:Ignore -->", "<!-- CraftingType:MaddyCore -->")
+                    IndexFile = Replace(IndexFile, "<!-- CraftingType:MaddyCraft -->", "<!-- CraftingType:MaddyCore -->")
+                    IndexFile = Replace(IndexFile, "<!-- CraftingType:Default -->", "<!-- CraftingType:MaddyCore -->")
                 End If
                 ' The same ten VGUI windows go off and all five Maddy windows come on, as for
                 ' MaddyCore, but CoreFlashCraft.xml is commented out.

@@ -36,13 +36,12 @@ Partial Public Class TBDSetup
                                                MsgBoxStyle.OkCancel, "Overwrite Warning"))
                     If CopyIndex = vbOK Then
                         FileIO.FileSystem.DeleteFile(IndexBackupName)
-                    Else
-                        ' Declining the overwrite leaves Load before the index is read. The form
-                        ' then shows no settings from the index or the config.
-                        Exit Sub
                     End If
                 End If
-                FileIO.FileSystem.CopyFile(IndexFileName, IndexBackupName)
+                ' Declining the overwrite keeps the old backup, and Load goes on to read the index.
+                If CopyIndex = vbOK Then
+                    FileIO.FileSystem.CopyFile(IndexFileName, IndexBackupName)
+                End If
             End If
         End If
 
@@ -114,12 +113,12 @@ Partial Public Class TBDSetup
 
     ''' <summary>
     ''' Setting Checked from code also raises this event, so loading an Ignore value from the index
-    ''' or the config shows the warning. Unchecking also runs this handler and sets CraftingType to
-    ''' Ignore again.
+    ''' or the config shows the warning. Unchecking leaves CraftingType alone, since the other
+    ''' crafting options set it on MouseClick or in the code that checks them.
     ''' </summary>
     Private Sub Craft_Ignore_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Craft_Ignore.CheckedChanged
-        CraftingType = "Ignore"
         If (Craft_Ignore.Checked) Then
+            CraftingType = "Ignore"
             NoChangeWarning("Crafting Windows")
         End If
     End Sub
@@ -239,6 +238,7 @@ Partial Public Class TBDSetup
             CheckLine = ""
             CheckLine = MysteryButton.ReadLine
         Next
+        MysteryButton.Close()
 
         If CheckLine <> Version Then
             MysteryNote = CStr(MsgBox("Incorrect Version detected, Configuration file will be recreated.  Be sure to check settings once complete.", _

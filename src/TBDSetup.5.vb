@@ -36,7 +36,8 @@ Partial Public Class TBDSetup
             Exit Sub
         End If
 
-        ' Yes sets Overwrite and No leaves it False. Cancel exits with nothing copied.
+        ' Yes sets Overwrite, so each existing file is asked about, and No leaves it False, so
+        ' only missing files are copied. Cancel exits with nothing copied.
         userchoice = MsgBox("This setup routine will copy any files from the install that are missing, do you wish to be prompted to overwrite existing files for upgrade purposes? (Yes will prompt for existing files, No will only replace missing files, Cancel will cancel this process.", MsgBoxStyle.YesNoCancel)
 
         If userchoice = vbCancel Then
@@ -59,31 +60,31 @@ Partial Public Class TBDSetup
         TBDLoader5 = FileIO.FileSystem.FileExists(TallaTecParentPath + "bin\UILoader5")
         TBDLoader6 = FileIO.FileSystem.FileExists(TallaTecParentPath + "bin\UILoader6")
 
-        ' When Overwrite is True, every file is copied over without a per-file prompt. The prompt
-        ' appears only when Overwrite is False and the target already exists.
-        If G15Preset = False Or Overwrite = True Then
+        ' A missing file is always copied. An existing one is left alone when Overwrite is False,
+        ' and with Overwrite True it is copied over only if the player answers Yes to its prompt.
+        If G15Preset = False Then
             ' CopyFile throws if the source under User is missing. Nothing here catches it, so
             ' every later file is skipped.
             My.Computer.FileSystem.CopyFile(TallaTecPath + "User\UserTallatecG15.ini", TallaTecParentPath + "bin\UserTallatecG15.ini", True)
-        Else
+        ElseIf Overwrite = True Then
             userchoice = MsgBox("The UserTallaTecG15.ini file exists, do you wish to overwrite?", MsgBoxStyle.YesNo)
             If userchoice = vbYes Then
                 My.Computer.FileSystem.CopyFile(TallaTecPath + "User\UserTallatecG15.ini", TallaTecParentPath + "bin\UserTallatecG15.ini", True)
             End If
         End If
 
-        If G19Preset = False Or Overwrite = True Then
+        If G19Preset = False Then
             My.Computer.FileSystem.CopyFile(TallaTecPath + "User\UserTallatecG19.ini", TallaTecParentPath + "bin\UserTallatecG19.ini", True)
-        Else
+        ElseIf Overwrite = True Then
             userchoice = MsgBox("The UserTallaTecG19.ini file exists, do you wish to overwrite?", MsgBoxStyle.YesNo)
             If userchoice = vbYes Then
                 My.Computer.FileSystem.CopyFile(TallaTecPath + "User\UserTallatecG19.ini", TallaTecParentPath + "bin\UserTallatecG19.ini", True)
             End If
         End If
 
-        If N52Preset = False Or Overwrite = True Then
+        If N52Preset = False Then
             My.Computer.FileSystem.CopyFile(TallaTecPath + "User\UserTallatecN52.ini", TallaTecParentPath + "bin\UserTallatecN52.ini", True)
-        Else
+        ElseIf Overwrite = True Then
             userchoice = MsgBox("The UserTallaTecN52.ini file exists, do you wish to overwrite?", MsgBoxStyle.YesNo)
             If userchoice = vbYes Then
                 My.Computer.FileSystem.CopyFile(TallaTecPath + "User\UserTallatecN52.ini", TallaTecParentPath + "bin\UserTallatecN52.ini", True)
@@ -92,54 +93,54 @@ Partial Public Class TBDSetup
 
         ' The six loader presets follow the same rule as the ini presets, with names that differ
         ' only by number.
-        If TBDLoader1 = False Or Overwrite = True Then
+        If TBDLoader1 = False Then
             My.Computer.FileSystem.CopyFile(TallaTecPath + "User\UILoader1", TallaTecParentPath + "bin\UILoader1", True)
-        Else
+        ElseIf Overwrite = True Then
             userchoice = MsgBox("The UI Load Preset #1 file exists, do you wish to overwrite?", MsgBoxStyle.YesNo)
             If userchoice = vbYes Then
                 My.Computer.FileSystem.CopyFile(TallaTecPath + "User\UILoader1", TallaTecParentPath + "bin\UILoader1", True)
             End If
         End If
 
-        If TBDLoader2 = False Or Overwrite = True Then
+        If TBDLoader2 = False Then
             My.Computer.FileSystem.CopyFile(TallaTecPath + "User\UILoader2", TallaTecParentPath + "bin\UILoader2", True)
-        Else
+        ElseIf Overwrite = True Then
             userchoice = MsgBox("The UI Load Preset #2 file exists, do you wish to overwrite?", MsgBoxStyle.YesNo)
             If userchoice = vbYes Then
                 My.Computer.FileSystem.CopyFile(TallaTecPath + "User\UILoader2", TallaTecParentPath + "bin\UILoader2", True)
             End If
         End If
 
-        If TBDLoader3 = False Or Overwrite = True Then
+        If TBDLoader3 = False Then
             My.Computer.FileSystem.CopyFile(TallaTecPath + "User\UILoader3", TallaTecParentPath + "bin\UILoader3", True)
-        Else
+        ElseIf Overwrite = True Then
             userchoice = MsgBox("The UI Load Preset #3 file exists, do you wish to overwrite?", MsgBoxStyle.YesNo)
             If userchoice = vbYes Then
                 My.Computer.FileSystem.CopyFile(TallaTecPath + "User\UILoader3", TallaTecParentPath + "bin\UILoader3", True)
             End If
         End If
 
-        If TBDLoader4 = False Or Overwrite = True Then
+        If TBDLoader4 = False Then
             My.Computer.FileSystem.CopyFile(TallaTecPath + "User\UILoader4", TallaTecParentPath + "bin\UILoader4", True)
-        Else
+        ElseIf Overwrite = True Then
             userchoice = MsgBox("The UI Load Preset #4 file exists, do you wish to overwrite?", MsgBoxStyle.YesNo)
             If userchoice = vbYes Then
                 My.Computer.FileSystem.CopyFile(TallaTecPath + "User\UILoader4", TallaTecParentPath + "bin\UILoader4", True)
             End If
         End If
 
-        If TBDLoader5 = False Or Overwrite = True Then
+        If TBDLoader5 = False Then
             My.Computer.FileSystem.CopyFile(TallaTecPath + "User\UILoader5", TallaTecParentPath + "bin\UILoader5", True)
-        Else
+        ElseIf Overwrite = True Then
             userchoice = MsgBox("The UI Load Preset #5 file exists, do you wish to overwrite?", MsgBoxStyle.YesNo)
             If userchoice = vbYes Then
                 My.Computer.FileSystem.CopyFile(TallaTecPath + "User\UILoader5", TallaTecParentPath + "bin\UILoader5", True)
             End If
         End If
 
-        If TBDLoader6 = False Or Overwrite = True Then
+        If TBDLoader6 = False Then
             My.Computer.FileSystem.CopyFile(TallaTecPath + "User\UILoader6", TallaTecParentPath + "bin\UILoader6", True)
-        Else
+        ElseIf Overwrite = True Then
             userchoice = MsgBox("The UI Load Preset #6 file exists, do you wish to overwrite?", MsgBoxStyle.YesNo)
             If userchoice = vbYes Then
                 My.Computer.FileSystem.CopyFile(TallaTecPath + "User\UILoader6", TallaTecParentPath + "bin\UILoader6", True)
@@ -158,9 +159,10 @@ Partial Public Class TBDSetup
         Dim filename As String
         Dim parenticnlocation As Integer
 
-        ' TallaTecPath is the folder of the running assembly.
-        wholefilename = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetName.CodeBase)
-        TallaTecPath = wholefilename
+        ' TallaTecPath is the folder of the running assembly, with a trailing separator so that
+        ' callers can append "User\..." directly.
+        wholefilename = System.IO.Path.GetDirectoryName(New Uri(System.Reflection.Assembly.GetExecutingAssembly.GetName.CodeBase).LocalPath)
+        TallaTecPath = wholefilename & System.IO.Path.DirectorySeparatorChar
         ' InStr is 1-based and returns 0 when the marker is absent.
         parenticnlocation = InStr(1, wholefilename, "\VGUIAssets\Shells", CompareMethod.Text)
         ' Mid keeps everything up to and including the marker's leading backslash. For

@@ -73,7 +73,7 @@ Public Class MakeChangesTests
             AssertEntries(index, True, "", MaddyWindows)
             AssertEntries(index, True, "", "CoreFlashCraft")
             AssertEntries(index, False, "", "Maddy_Crafting")
-            Assert.Contains("<!-- CraftingType:Default -->", index)
+            Assert.Contains("<!-- CraftingType:MaddyCore -->", index)
 
             shell.Write("TallaTec_Config.cfg", config.Replace("CraftingType:Default", "CraftingType:MaddyCraft"))
             shell.Start().MakeChanges.PerformClick()

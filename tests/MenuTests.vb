@@ -7,6 +7,7 @@ Public Class MenuTests
             Dim config = shell.Read("TallaTec_Config.cfg")
             shell.Write("TallaTec_Config.cfg", "edited")
             form.HotBar_40.Checked = True
+            form.Craft_Ignore.Checked = True
             shell.Answer(DialogResult.No)
             form.RescanConfigurationToolStripMenuItem.PerformClick()
             Assert.Equal("edited", shell.Read("TallaTec_Config.cfg"))
@@ -41,6 +42,38 @@ Public Class MenuTests
                 Threading.Thread.Sleep(100)
             Next
             Assert.True(started)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SetupCopiesMissingPresetsAndAsksBeforeOverwritingOnYesOnly()
+        Using shell As New Shell
+            Dim form = shell.Start()
+            Dim presets = {"UserTallatecG15.ini", "UserTallatecG19.ini", "UserTallatecN52.ini", "UILoader1", "UILoader2", "UILoader3", "UILoader4", "UILoader5", "UILoader6"}
+            For Each preset In presets
+                IO.File.WriteAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "User\" & preset), "new " & preset)
+            Next
+            shell.Write("bin\UILoader1", "mine")
+            form.SetupTallaTecTellaviaToolStripMenuItem.Enabled = True
+            shell.Titles.Clear()
+            shell.Answer(DialogResult.Yes)
+            shell.Answer(DialogResult.No)
+            form.SetupTallaTecTellaviaToolStripMenuItem.PerformClick()
+            Assert.Equal(3, shell.Titles.Count)
+            Assert.Equal("mine", shell.Read("bin\UILoader1"))
+            Assert.Equal("new UILoader2", shell.Read("bin\UILoader2"))
+
+            shell.Write("bin\UILoader2", "mine")
+            For Each reply In {DialogResult.Yes, DialogResult.Yes, DialogResult.No, DialogResult.No, DialogResult.No, DialogResult.Yes}
+                shell.Answer(reply)
+            Next
+            form.SetupTallaTecTellaviaToolStripMenuItem.PerformClick()
+            Assert.Equal(15, shell.Titles.Count)
+            Assert.Equal("new UILoader1", shell.Read("bin\UILoader1"))
+            Assert.Equal("mine", shell.Read("bin\UILoader2"))
+            For Each preset In presets
+                IO.File.Delete(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "User\" & preset))
+            Next
         End Using
     End Sub
 

@@ -9,6 +9,7 @@ Public Class StartTests
             Assert.Equal(shell.Read("index.xml"), shell.Read("Backup_index.xml"))
             Dim written = shell.Read(Config)
             Assert.StartsWith("TallaTec Tellavia UI Configuration" & vbCrLf & "2.9" & vbCrLf, written)
+            Assert.True(IO.File.Exists(written.Split({vbCrLf}, StringSplitOptions.None)(2) & "IxvoVex.exe"))
             For Each line In {"IconBuffs:Standard", "TextBuffs:Standard", "CraftingType:Default", "HotBarType:Default",
                               "QuestLogType:Default", "AbilitiesType:Default", "BankSize:Ignore", "QuestTracker:Default",
                               "GearSwitch:On", "GamingKey:Ignore"}
@@ -51,6 +52,13 @@ Public Class StartTests
             Assert.DoesNotContain("Configuration Written", shell.Titles)
             Assert.True(form.HotBar_40.Checked)
             Assert.Equal(kept, shell.Read(Config))
+
+            shell.Write("Backup_index.xml", "kept")
+            shell.Answer(DialogResult.OK)
+            shell.Answer(DialogResult.Cancel)
+            form = shell.Start()
+            Assert.True(form.HotBar_40.Checked)
+            Assert.Equal("kept", shell.Read("Backup_index.xml"))
         End Using
     End Sub
 

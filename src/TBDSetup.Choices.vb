@@ -62,43 +62,43 @@ Partial Public Class TBDSetup
     Private Sub DefaultAbilities_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AbilitiesStyle_Default.CheckedChanged
         AbilitiesType = "Default"
     End Sub
-    Private Sub RadioButton1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Bank_Large.CheckedChanged
+    Private Sub Bank_Large_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Bank_Large.CheckedChanged
         BankSize = "Large"
     End Sub
 
-    Private Sub RadioButton2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Bank_Small.CheckedChanged
+    Private Sub Bank_Small_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Bank_Small.CheckedChanged
         BankSize = "Small"
     End Sub
 
-    Private Sub RadioButton3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QuestTracker_Small.CheckedChanged
+    Private Sub QuestTracker_Small_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QuestTracker_Small.CheckedChanged
         QuestTracker = "Small"
     End Sub
 
-    Private Sub RadioButton4_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QuestTracker_Default.CheckedChanged
+    Private Sub QuestTracker_Default_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QuestTracker_Default.CheckedChanged
         QuestTracker = "Default"
     End Sub
 
-    Private Sub RadioButton5_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BuffIcon_StandardTellavia.CheckedChanged, BuffIcon_StandardDrox.CheckedChanged
+    Private Sub BuffIcon_Standard_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BuffIcon_StandardTellavia.CheckedChanged, BuffIcon_StandardDrox.CheckedChanged
         IconBuffs = "Standard"
     End Sub
 
-    Private Sub RadioButton6_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BuffIcon_SmallTellavia.CheckedChanged, BuffIcon_SmallDrox.CheckedChanged
+    Private Sub BuffIcon_Small_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BuffIcon_SmallTellavia.CheckedChanged, BuffIcon_SmallDrox.CheckedChanged
         IconBuffs = "Small"
     End Sub
 
-    Private Sub RadioButton7_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BuffText_StandardTellavia.CheckedChanged, BuffText_StandardDrox.CheckedChanged
+    Private Sub BuffText_Standard_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BuffText_StandardTellavia.CheckedChanged, BuffText_StandardDrox.CheckedChanged
         TextBuffs = "Standard"
     End Sub
 
-    Private Sub RadioButton8_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BuffText_SmallTellavia.CheckedChanged, BuffText_SmallDrox.CheckedChanged
+    Private Sub BuffText_Small_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BuffText_SmallTellavia.CheckedChanged, BuffText_SmallDrox.CheckedChanged
         TextBuffs = "Small"
     End Sub
 
-    Private Sub RadioButton11_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GearSwitcher_On.CheckedChanged
+    Private Sub GearSwitcher_On_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GearSwitcher_On.CheckedChanged
         GearSwitch = "On"
     End Sub
 
-    Private Sub RadioButton12_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GearSwitcher_Off.CheckedChanged
+    Private Sub GearSwitcher_Off_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GearSwitcher_Off.CheckedChanged
         GearSwitch = "Off"
     End Sub
 
@@ -171,7 +171,7 @@ Partial Public Class TBDSetup
         GamingKey = "Ignore"
     End Sub
 
-    Private Sub RadioButton1_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BuffBar_TallaTec.CheckedChanged
+    Private Sub BuffBar_TallaTec_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BuffBar_TallaTec.CheckedChanged
         BuffBar = "TallaTec"
     End Sub
 

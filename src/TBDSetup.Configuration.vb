@@ -28,12 +28,12 @@ Partial Public Class TBDSetup
         If Not FileIO.FileSystem.FileExists(IndexBackupName) Then
             FileIO.FileSystem.CopyFile(IndexFileName, IndexBackupName)
         Else
-            CopyIndex = CStr(MsgBox("Index.xml file is present, ready to modify windows.  Do you wish to make a backup copy and overwrite existing backup?", _
-                                       MsgBoxStyle.OkCancel, "IxvoVex"))
+            CopyIndex = MsgBox("Index.xml file is present, ready to modify windows.  Do you wish to make a backup copy and overwrite existing backup?", _
+                                       MsgBoxStyle.OkCancel, "IxvoVex")
             If CopyIndex = vbOK Then
                 If FileIO.FileSystem.FileExists(IndexBackupName) Then
-                    CopyIndex = CStr(MsgBox("Backup file name exists, do you wish to overwrite? Choosing not to overwrite will have no backup made", _
-                                               MsgBoxStyle.OkCancel, "Overwrite Warning"))
+                    CopyIndex = MsgBox("Backup file name exists, do you wish to overwrite? Choosing not to overwrite will have no backup made", _
+                                               MsgBoxStyle.OkCancel, "Overwrite Warning")
                     If CopyIndex = vbOK Then
                         FileIO.FileSystem.DeleteFile(IndexBackupName)
                     End If
@@ -65,8 +65,8 @@ Partial Public Class TBDSetup
         ' sets.
         ReadCurrentConfiguration()
         CreateConfigFile()
-        CopyIndex = CStr(MsgBox("Configuration file is created, please double check all settings before making changes.",
-                                MsgBoxStyle.OkOnly, "Configuration Written"))
+        MsgBox("Configuration file is created, please double check all settings before making changes.",
+               MsgBoxStyle.OkOnly, "Configuration Written")
         CheckVGClientFile()
 
     End Sub
@@ -76,7 +76,6 @@ Partial Public Class TBDSetup
     ''' </summary>
     Private Sub CheckVGClientFile()
         'Instructions to properly set up folder structure.
-        Dim CopyIndex As String
         Dim ActiveUI As String
         Dim VGClientFileName As String
         Dim VGClientFile As String
@@ -85,15 +84,15 @@ Partial Public Class TBDSetup
         VGClientFileName = TallaTecParentPath & "bin\VGClient.ini"
         ActiveUI = "ShellName=TellaviaUI"
         If Not FileIO.FileSystem.FileExists(VGClientFileName) Then
-            CopyIndex = CStr(MsgBox("It does not appear then configuration file for the game is present, " &
-                                    "please run the game and exit to create this file.", MsgBoxStyle.OkCancel))
+            MsgBox("It does not appear then configuration file for the game is present, " &
+                   "please run the game and exit to create this file.", MsgBoxStyle.OkCancel)
             Exit Sub
         End If
         VGClientFile = My.Computer.FileSystem.ReadAllText(VGClientFileName)
         ' Any occurrence of the text counts, case-insensitively, wherever it appears in the file.
         If InStr(VGClientFile, ActiveUI, CompareMethod.Text) = 0 Then
-            CopyIndex = CStr(MsgBox("It does not appear that TellaviaUI is the default UI for this installation, " &
-                                    "please read instructions on how to change the VGClient.ini file.", MsgBoxStyle.OkCancel, "TallaTec TellaviaUI Setup"))
+            MsgBox("It does not appear that TellaviaUI is the default UI for this installation, " &
+                   "please read instructions on how to change the VGClient.ini file.", MsgBoxStyle.OkCancel, "TallaTec TellaviaUI Setup")
             Exit Sub
         End If
     End Sub
@@ -105,9 +104,8 @@ Partial Public Class TBDSetup
     End Sub
 
     Private Sub HoustonThereIsAProblem()
-        Dim CopyIndex As String
-        CopyIndex = CStr(MsgBox("There is a problem with the TallaTec Tellavia install, files are bad or missing.  Please reinstall TallaTec Tellavia and rerun setup",
-                                MsgBoxStyle.OkCancel, "Error"))
+        MsgBox("There is a problem with the TallaTec Tellavia install, files are bad or missing.  Please reinstall TallaTec Tellavia and rerun setup",
+               MsgBoxStyle.OkCancel, "Error")
         Me.Close()
     End Sub
 
@@ -159,7 +157,6 @@ Partial Public Class TBDSetup
         FileIO.FileSystem.WriteAllText(ConfigFileName, ConfigFile, False)
 
         Dim NotChanged As String
-        Dim UserReply As String
         ' GearSwitch is not listed because it takes only On or Off. If IconBuffs and HotBarType
         ' are ignored, the list is ", Icon Buffs, Hotbars". Its leading comma joins onto the
         ' message text below.
@@ -214,7 +211,7 @@ Partial Public Class TBDSetup
             NotChanged = NotChanged & IgnoredString
             NotChanged = NotChanged & ". If this does not appear to be right, " &
                 "please go back through setup and make changes again."
-            UserReply = CStr(MsgBox(NotChanged, MsgBoxStyle.OkCancel, "Some Windows not Changed"))
+            MsgBox(NotChanged, MsgBoxStyle.OkCancel, "Some Windows not Changed")
         End If
 
     End Sub
@@ -241,12 +238,12 @@ Partial Public Class TBDSetup
         MysteryButton.Close()
 
         If CheckLine <> Version Then
-            MysteryNote = CStr(MsgBox("Incorrect Version detected, Configuration file will be recreated.  Be sure to check settings once complete.", _
-                                     MsgBoxStyle.OkOnly, "Incorrect Version"))
+            MsgBox("Incorrect Version detected, Configuration file will be recreated.  Be sure to check settings once complete.", _
+                   MsgBoxStyle.OkOnly, "Incorrect Version")
             ReadCurrentConfiguration()
             CreateConfigFile()
-            MysteryNote = CStr(MsgBox("Configuration file is created, please double check all settings before making changes.",
-                                MsgBoxStyle.OkOnly, "Configuration Written"))
+            MsgBox("Configuration file is created, please double check all settings before making changes.",
+                   MsgBoxStyle.OkOnly, "Configuration Written")
         End If
 
         'Read Buff Configuration
@@ -555,13 +552,13 @@ Partial Public Class TBDSetup
     ''' </summary>
     Private Sub RescanConfigurationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RescanConfigurationToolStripMenuItem.Click
         Dim UserReply As String
-        UserReply = CStr(MsgBox("Going to rescan the index.xml file to make sure defaults match configuration file, do you wish to continue?",
-                                             MsgBoxStyle.YesNo, "Rescan Configuration"))
+        UserReply = MsgBox("Going to rescan the index.xml file to make sure defaults match configuration file, do you wish to continue?",
+                                             MsgBoxStyle.YesNo, "Rescan Configuration")
         If UserReply = vbYes Then
             ReadCurrentConfiguration()
             CreateConfigFile()
-            UserReply = CStr(MsgBox("Configuration file is created, please double check all settings before making changes.",
-                                    MsgBoxStyle.OkCancel, "Configuration Written"))
+            MsgBox("Configuration file is created, please double check all settings before making changes.",
+                   MsgBoxStyle.OkCancel, "Configuration Written")
 
         End If
     End Sub

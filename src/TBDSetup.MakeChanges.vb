@@ -571,7 +571,7 @@ Partial Public Class TBDSetup
 
             ' Reached only when both the index write and CreateConfigFile have returned without
             ' throwing.
-            response = MsgBox("Index.xml and configuration file are updated with selections.", MsgBoxStyle.OkCancel, "Done")
+            MsgBox("Index.xml and configuration file are updated with selections.", MsgBoxStyle.OkCancel, "Done")
         End If
     End Sub
 End Class

@@ -6,10 +6,9 @@ Partial Public Class TBDSetup
     ''' be not controled by IxvoVex."
     ''' </summary>
     Private Sub NoChangeWarning(ByVal WindowType)
-        Dim nwtext As String = ""
-        Dim msg As String
+        Dim nwtext As String
         nwtext = WindowType & " has been selected to be not controled by IxvoVex."
-        msg = MsgBox(nwtext, MsgBoxStyle.OkCancel, "Ignored Warning")
+        MsgBox(nwtext, MsgBoxStyle.OkCancel, "Ignored Warning")
     End Sub
 
 
@@ -147,7 +146,7 @@ Partial Public Class TBDSetup
             End If
         End If
 
-        userchoice = MsgBox("All files have been put in the right folders.  Be sure to read instructions if you want to use either the G15, G19, or the N52 User files.", MsgBoxStyle.OkCancel)
+        MsgBox("All files have been put in the right folders.  Be sure to read instructions if you want to use either the G15, G19, or the N52 User files.", MsgBoxStyle.OkCancel)
 
 
     End Sub

@@ -224,18 +224,14 @@ Partial Public Class TBDSetup
     Private Sub ReadConfigFile() 'Use a config File
         Dim CheckLine As String
         Dim WhichLine As Integer
-        Dim MysteryNote As String
-        Dim MysteryButton As System.IO.StreamReader
-        Dim TallaTecIniFile As String
-        TallaTecIniFile = "TallaTec_Config.cfg"
-        MysteryButton = My.Computer.FileSystem.OpenTextFileReader(TallaTecIniFile)
+        Dim ConfigReader As System.IO.StreamReader
+        ConfigReader = My.Computer.FileSystem.OpenTextFileReader(ConfigFileName)
 
         'read second line to see if we match with VERSION number
         For WhichLine = 1 To 2
-            CheckLine = ""
-            CheckLine = MysteryButton.ReadLine
+            CheckLine = ConfigReader.ReadLine
         Next
-        MysteryButton.Close()
+        ConfigReader.Close()
 
         If CheckLine <> Version Then
             MsgBox("Incorrect Version detected, Configuration file will be recreated.  Be sure to check settings once complete.", _

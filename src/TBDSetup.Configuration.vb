@@ -98,9 +98,8 @@ Partial Public Class TBDSetup
     End Sub
 
     Private Sub AboutToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AboutToolStripMenuItem.Click
-        Dim CopyIndex As String
-        CopyIndex = CStr(MsgBox("IxvoVex v.2.9",
-                                MsgBoxStyle.OkCancel, "About"))
+        MsgBox("IxvoVex v." & Version,
+               MsgBoxStyle.OkCancel, "About")
     End Sub
 
     Private Sub HoustonThereIsAProblem()

@@ -349,7 +349,7 @@ Partial Public Class TBDSetup
                     IndexFile = Replace(IndexFile, "<Window filename=""CoreQuests.xml""/>", "<!--Window filename=""CoreQuests.xml""/-->")
                 End If
             End If
-            If AbilitiesType <> "Ignore then" Then
+            If AbilitiesType <> "Ignore" Then
                 ' Abilities follow the same three-way pattern as the quest log. Book selects
                 ' Tellavia_Abilities.xml, Core selects CoreAbilities.xml and Default selects
                 ' VGUIAbilities.xml.

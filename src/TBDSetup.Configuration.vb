@@ -1,6 +1,3 @@
-Imports System.IO
-
-
 Partial Public Class TBDSetup
     Inherits System.Windows.Forms.Form
 

@@ -154,22 +154,20 @@ Partial Public Class TBDSetup
     Private Sub FindTallaTecPath()
         'This will find the path where this directory is located.
 
-        Dim wholefilename As String
-        Dim filename As String
+        Dim programfolder As String
         Dim parenticnlocation As Integer
 
         ' TallaTecPath is the folder of the running assembly, with a trailing separator so that
         ' callers can append "User\..." directly.
-        wholefilename = System.IO.Path.GetDirectoryName(New Uri(System.Reflection.Assembly.GetExecutingAssembly.GetName.CodeBase).LocalPath)
-        TallaTecPath = wholefilename & System.IO.Path.DirectorySeparatorChar
+        programfolder = System.IO.Path.GetDirectoryName(New Uri(System.Reflection.Assembly.GetExecutingAssembly.GetName.CodeBase).LocalPath)
+        TallaTecPath = programfolder & System.IO.Path.DirectorySeparatorChar
         ' InStr is 1-based and returns 0 when the marker is absent.
-        parenticnlocation = InStr(1, wholefilename, "\VGUIAssets\Shells", CompareMethod.Text)
+        parenticnlocation = InStr(1, programfolder, "\VGUIAssets\Shells", CompareMethod.Text)
         ' Mid keeps everything up to and including the marker's leading backslash. For
         ' "C:\Game\VGUIAssets\Shells\X" the position is 8, which gives "C:\Game\". The trailing
         ' backslash lets callers append "bin\..." directly. With no match the length is 0, the
         ' parent path is empty, and the bin targets become relative paths.
-        filename = Mid(wholefilename, 1, parenticnlocation)
-        TallaTecParentPath = filename
+        TallaTecParentPath = Mid(programfolder, 1, parenticnlocation)
     End Sub
 
 End Class
